@@ -73,7 +73,6 @@ Partial Class prelauncher
         Me.ControlBox = False
         Me.Controls.Add(Me.winplayer)
         Me.Controls.Add(Me.Label1)
-        Me.Enabled = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "prelauncher"
