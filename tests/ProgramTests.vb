@@ -4,8 +4,8 @@ Imports System.Security.Cryptography
 Imports System.Text
 Imports Xunit
 
-' Every test starts the built program as a user does, from a new folder of its own, where it keeps
-' config.txt, and with its saved settings under that folder (XDG_DATA_HOME, where Mono keeps them).
+' The tests start the built program as a user does (all but the settings window, which runs here),
+' from a new folder of their own that holds config.txt and, under XDG_DATA_HOME, the saved settings.
 Public Class ProgramTests
     ReadOnly exe As String = Path.Combine(AppContext.BaseDirectory, "LockScreenMusic.exe")
     ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
