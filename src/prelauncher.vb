@@ -44,6 +44,7 @@ Public Class prelauncher
                 Case ""
                     MainMenu.Show()
                     Me.Close()
+                    Exit Sub
                 Case Nothing
                     MainMenu.Show()
                     Me.Close()
@@ -57,6 +58,10 @@ Public Class prelauncher
                     lines(2) = False
                     lines(3) = False
                     lines(4) = False
+                    ' The default content, without the trailing separator, also tells the service to
+                    ' stop its ambient.
+                    IO.File.WriteAllText(master_file, "False#/#False#/#False#/#False#/#False")
+                    End
                 Case "/amb-windows"
                     lines(2) = True
                 Case "/amb-lockscreen"
@@ -117,7 +122,7 @@ Public Class prelauncher
                 flag1 = False
                 If My.Settings.player = "native" Then
                     My.Computer.Audio.Play(My.Settings.audio_logout, AudioPlayMode.WaitToComplete)
-                    My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
+                    If My.Settings.audio_ambientLockScreen <> "" Then My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
                 ElseIf My.Settings.player = "winplayer" Then
                     winplayer.URL = My.Settings.audio_logout
                     winplayer.Ctlcontrols.play()
@@ -134,7 +139,7 @@ Public Class prelauncher
                 flag1 = False
                 If My.Settings.player = "native" Then
                     My.Computer.Audio.Play(My.Settings.audio_ambientWindows, AudioPlayMode.WaitToComplete)
-                    My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
+                    If My.Settings.audio_ambientLockScreen <> "" Then My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
                 ElseIf My.Settings.player = "winplayer" Then
                     winplayer.URL = My.Settings.audio_ambientWindows
                     winplayer.Ctlcontrols.play()
@@ -170,6 +175,11 @@ Public Class prelauncher
                 End If
             End If
 
+        ElseIf lines.Count = 5 Then
+            ' Only /amb-kill (or a new file) writes no trailing separator: the ambient stops.
+            flag1 = False
+            winplayer.Ctlcontrols.stop()
+            My.Computer.Audio.Stop()
         End If
         ' Writes back any flags not handled this tick, which also changes the length for the next
         ' check.
@@ -182,9 +192,10 @@ Public Class prelauncher
         If flag = True Then
             Exit Sub
         End If
-        ' While nothing is playing and no follow-up is pending, all flags are reset every 200 ms.
+        ' While nothing is playing and no follow-up is pending, all flags are reset every 200 ms once
+        ' the service has read them.
         If flag1 = False Then
-            IO.File.WriteAllText(master_file, "False#/#False#/#False#/#False#/#False")
+            If New IO.FileInfo(master_file).Length = weight Then IO.File.WriteAllText(master_file, "False#/#False#/#False#/#False#/#False#/#")
             Exit Sub
         ElseIf flag1 = True Then
             If My.Settings.player = "native" Then

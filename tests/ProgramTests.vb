@@ -47,7 +47,7 @@ Public Class ProgramTests
     <Fact>
     Sub AmbKillClearsEveryFlag()
         File.WriteAllText(config, "True#/#True#/#True#/#True#/#True#/#")
-        Assert.Equal("False#/#False#/#False#/#False#/#False#/#", Run("/amb-kill"))
+        Assert.Equal("False#/#False#/#False#/#False#/#False", Run("/amb-kill"))
     End Sub
 
     <Fact>
@@ -69,17 +69,24 @@ Public Class ProgramTests
             "<setting name=""audio_login"" serializeAs=""String""><value>login.wav</value></setting>" &
             "<setting name=""audio_ambientWindows"" serializeAs=""String""><value>desktop.wav</value></setting>" &
             "<setting name=""audio_ambientLockScreen"" serializeAs=""String""><value>lock.wav</value></setting>" &
+            "<setting name=""audio_ambientIdle"" serializeAs=""String""><value>idle.wav</value></setting>" &
             "</LockScreen_Music.My.MySettings></userSettings></configuration>")
         Using service = Start("/service")
             Try
                 Assert.True(Printed("winplayer: play desktop.wav"))
                 Assert.True(Printed("winplayer: play lock.wav (loop)"))
+                ' Two flags at once: the second waits for the next tick while nothing plays.
+                File.WriteAllText(config, "True#/#False#/#False#/#False#/#True#/#")
+                Assert.True(Printed("winplayer: play login.wav"))
+                Assert.True(Printed("winplayer: play idle.wav (loop)"))
                 ' No logout sound is set, so its flag stays raised.
                 Run("/logout")
                 Threading.Thread.Sleep(1000)
                 Assert.Equal("False#/#True#/#False#/#False#/#False#/#", File.ReadAllText(config))
                 Run("/login")
                 Assert.True(Printed("winplayer: play login.wav"))
+                Run("/amb-kill")
+                Assert.True(Printed("winplayer: stop"))
             Finally
                 service.Kill()
             End Try

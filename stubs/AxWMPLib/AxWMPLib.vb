@@ -1,6 +1,7 @@
 ' Stand-in for Windows Media Player's ActiveX control (AxWMPLib and WMPLib), which needs COM and a
 ' renderer that this machine does not have. It renders nothing: play() writes one line to standard
-' output naming the URL and whether it loops. A looped item stays playing; any other ends at once.
+' output naming the URL and whether it loops, and stop() one line. A looped item stays playing; any
+' other ends at once.
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
@@ -52,6 +53,11 @@ Namespace AxWMPLib
             Dim looped = player.settings.looped
             Console.WriteLine("winplayer: play " & player.URL & If(looped, " (loop)", ""))
             player.playState = If(looped, WMPLib.WMPPlayState.wmppsPlaying, WMPLib.WMPPlayState.wmppsStopped)
+        End Sub
+
+        Public Sub [stop]()
+            Console.WriteLine("winplayer: stop")
+            player.playState = WMPLib.WMPPlayState.wmppsStopped
         End Sub
     End Class
 End Namespace
