@@ -1,6 +1,6 @@
 Public Class prelauncher
 
-    Dim flag1 As Boolean = False
+    Dim lockscreen_pending As Boolean = False
     ''' <summary>
     ''' Takes the executable's file name and folder. For example, "C:\Apps\lsm.exe" gives nombre
     ''' "lsm.exe", and splitting on that name leaves "C:\Apps\" as the next-to-last piece.
@@ -105,7 +105,7 @@ Public Class prelauncher
             winplayer.settings.setMode("Loop", False)
             If My.Settings.audio_login <> "" Then
                 lines(0) = False
-                flag1 = False
+                lockscreen_pending = False
                 If My.Settings.player = "native" Then
                     ' WaitToComplete blocks the UI thread, so no timer ticks until the sound ends.
                     My.Computer.Audio.Play(My.Settings.audio_login, AudioPlayMode.WaitToComplete)
@@ -119,7 +119,7 @@ Public Class prelauncher
             winplayer.settings.setMode("Loop", False)
             If My.Settings.audio_logout <> "" Then
                 lines(1) = False
-                flag1 = False
+                lockscreen_pending = False
                 If My.Settings.player = "native" Then
                     My.Computer.Audio.Play(My.Settings.audio_logout, AudioPlayMode.WaitToComplete)
                     If My.Settings.audio_ambientLockScreen <> "" Then My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
@@ -127,7 +127,7 @@ Public Class prelauncher
                     winplayer.URL = My.Settings.audio_logout
                     winplayer.Ctlcontrols.play()
                     ' Makes Timer2 loop the lock-screen ambient once this sound stops.
-                    flag1 = True
+                    lockscreen_pending = True
                 End If
             End If
 
@@ -136,14 +136,14 @@ Public Class prelauncher
             winplayer.settings.setMode("Loop", False)
             If My.Settings.audio_ambientWindows <> "" Then
                 lines(2) = False
-                flag1 = False
+                lockscreen_pending = False
                 If My.Settings.player = "native" Then
                     My.Computer.Audio.Play(My.Settings.audio_ambientWindows, AudioPlayMode.WaitToComplete)
                     If My.Settings.audio_ambientLockScreen <> "" Then My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
                 ElseIf My.Settings.player = "winplayer" Then
                     winplayer.URL = My.Settings.audio_ambientWindows
                     winplayer.Ctlcontrols.play()
-                    flag1 = True
+                    lockscreen_pending = True
                 End If
             End If
 
@@ -151,7 +151,7 @@ Public Class prelauncher
             winplayer.settings.setMode("Loop", False)
             If My.Settings.audio_ambientLockScreen <> "" Then
                 lines(3) = False
-                flag1 = False
+                lockscreen_pending = False
                 If My.Settings.player = "native" Then
                     My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
                 ElseIf My.Settings.player = "winplayer" Then
@@ -165,7 +165,7 @@ Public Class prelauncher
             winplayer.settings.setMode("Loop", False)
             If My.Settings.audio_ambientIdle <> "" Then
                 lines(4) = False
-                flag1 = False
+                lockscreen_pending = False
                 If My.Settings.player = "native" Then
                     My.Computer.Audio.Play(My.Settings.audio_ambientIdle, AudioPlayMode.BackgroundLoop)
                 ElseIf My.Settings.player = "winplayer" Then
@@ -177,7 +177,7 @@ Public Class prelauncher
 
         ElseIf lines.Count = 5 Then
             ' Only /amb-kill (or a new file) writes no trailing separator: the ambient stops.
-            flag1 = False
+            lockscreen_pending = False
             winplayer.Ctlcontrols.stop()
             My.Computer.Audio.Stop()
         End If
@@ -194,16 +194,16 @@ Public Class prelauncher
         End If
         ' While nothing is playing and no follow-up is pending, all flags are reset every 200 ms once
         ' the service has read them.
-        If flag1 = False Then
+        If lockscreen_pending = False Then
             If New IO.FileInfo(master_file).Length = weight Then IO.File.WriteAllText(master_file, "False#/#False#/#False#/#False#/#False#/#")
             Exit Sub
-        ElseIf flag1 = True Then
+        ElseIf lockscreen_pending = True Then
             If My.Settings.player = "native" Then
-                flag1 = False
+                lockscreen_pending = False
                 My.Computer.Audio.Play(My.Settings.audio_ambientLockScreen, AudioPlayMode.BackgroundLoop)
                 Exit Sub
             ElseIf My.Settings.player = "winplayer" Then
-                flag1 = False
+                lockscreen_pending = False
                 winplayer.URL = My.Settings.audio_ambientLockScreen
                 winplayer.settings.setMode("Loop", True)
                 winplayer.Ctlcontrols.play()
