@@ -188,8 +188,7 @@ Public Class prelauncher
     End Sub
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
 
-        Dim flag As Boolean = (winplayer.playState = WMPLib.WMPPlayState.wmppsPlaying)
-        If flag = True Then
+        If winplayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
             Exit Sub
         End If
         ' While nothing is playing and no follow-up is pending, all flags are reset every 200 ms once
