@@ -9,7 +9,7 @@ Public Class prelauncher
     Dim nombre = nombre_raw(nombre_raw.Count - 1)
     Dim ruta_raw() As String = Split(Application.ExecutablePath, nombre)
     Dim ruta = ruta_raw(ruta_raw.Count - 2)
-    Dim weight As Long = 0
+    Dim read_length As Long = 0
     Dim startup_flag As Boolean = False
     ''' <summary>
     ''' The flag file is shared by every instance started from the same folder. Its five flags are
@@ -92,11 +92,11 @@ Public Class prelauncher
 
         ' The file is reread only when its length changes. "True" is one character shorter than
         ' "False", so each flag change alters the length, e.g. 40 characters becomes 39.
-        If reader.Length = weight Then
+        If reader.Length = read_length Then
             Exit Sub
         Else
             lines = Split(IO.File.ReadAllText(master_file), "#/#")
-            weight = reader.Length
+            read_length = reader.Length
         End If
 
         ' Only the first true flag is handled per tick, and the others wait for later ticks. A
@@ -194,7 +194,7 @@ Public Class prelauncher
         ' While nothing is playing and no follow-up is pending, all flags are reset every 200 ms once
         ' the service has read them.
         If lockscreen_pending = False Then
-            If New IO.FileInfo(master_file).Length = weight Then IO.File.WriteAllText(master_file, "False#/#False#/#False#/#False#/#False#/#")
+            If New IO.FileInfo(master_file).Length = read_length Then IO.File.WriteAllText(master_file, "False#/#False#/#False#/#False#/#False#/#")
             Exit Sub
         ElseIf lockscreen_pending = True Then
             If My.Settings.player = "native" Then
