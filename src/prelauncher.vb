@@ -88,15 +88,15 @@ Public Class prelauncher
     Private Sub operador_Tick(sender As Object, e As EventArgs) Handles operador.Tick
 
         Dim lines() As String
-        Dim reader As IO.FileInfo = New IO.FileInfo(master_file)
+        Dim info As IO.FileInfo = New IO.FileInfo(master_file)
 
         ' The file is reread only when its length changes. "True" is one character shorter than
         ' "False", so each flag change alters the length, e.g. 40 characters becomes 39.
-        If reader.Length = read_length Then
+        If info.Length = read_length Then
             Exit Sub
         Else
             lines = Split(IO.File.ReadAllText(master_file), "#/#")
-            read_length = reader.Length
+            read_length = info.Length
         End If
 
         ' Only the first true flag is handled per tick, and the others wait for later ticks. A
