@@ -77,7 +77,7 @@ Public Class prelauncher
             End Select
             ' The trailing separator makes Split return six pieces, of which only the first five
             ' are read. End then terminates the calling instance.
-            IO.File.WriteAllText(master_file, "" + lines(0) + "#/#" + lines(1) + "#/#" + lines(2) + "#/#" + lines(3) + "#/#" + lines(4) + "#/#")
+            IO.File.WriteAllText(master_file, lines(0) + "#/#" + lines(1) + "#/#" + lines(2) + "#/#" + lines(3) + "#/#" + lines(4) + "#/#")
             End
         Catch ex As IndexOutOfRangeException
             MainMenu.Show()
@@ -183,7 +183,7 @@ Public Class prelauncher
         End If
         ' Writes back any flags not handled this tick, which also changes the length for the next
         ' check.
-        IO.File.WriteAllText(master_file, "" + lines(0) + "#/#" + lines(1) + "#/#" + lines(2) + "#/#" + lines(3) + "#/#" + lines(4) + "#/#")
+        IO.File.WriteAllText(master_file, lines(0) + "#/#" + lines(1) + "#/#" + lines(2) + "#/#" + lines(3) + "#/#" + lines(4) + "#/#")
 
     End Sub
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
@@ -224,7 +224,7 @@ Public Class prelauncher
     Sub killProgram()
         Dim myProcessStartInfo As ProcessStartInfo
         ' Force-ends every process with this image name, this one included.
-        myProcessStartInfo = New ProcessStartInfo("taskkill.exe", "/F /IM """ + nombre + """"c)
+        myProcessStartInfo = New ProcessStartInfo("taskkill.exe", "/F /IM """ + nombre + """")
         myProcessStartInfo.WindowStyle = ProcessWindowStyle.Hidden
         Process.Start(myProcessStartInfo)
     End Sub
